@@ -44,4 +44,14 @@ Namespace My
             End Get
         End Property
     End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module MySettingsProperty
+
+        Friend ReadOnly Property Settings() As Global.WinPE_Shell.exe.My.MySettings
+            Get
+                Return Global.WinPE_Shell.exe.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
